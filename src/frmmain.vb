@@ -51,7 +51,6 @@ Public Class frmmain
     Private Sub ProgressBar()
         Control.CheckForIllegalCrossThreadCalls = False
         Me.ToolStripProgressBar1.PerformStep()
-        Control.CheckForIllegalCrossThreadCalls = True
     End Sub
 
     Public Function GoogleSearchAdvanced(ByVal whattosearchfor As Object) As Object
@@ -373,7 +372,7 @@ Public Class frmmain
 
         globaltimeout = 100000
         searchengine = "http://www.google.com/search?hl=en&q="
-        searchlink = "Google.com"
+        searchlink = "http://www.google.com"
 
         Me.tmrupdate.Start()
 
@@ -604,7 +603,7 @@ Public Class frmmain
             Case Else
                 n = Me.cblocal.Text
                 lastindex = n.IndexOf(" ")
-                searchlink = "http://" & Strings.Right(n, n.Length - lastindex - 2)
+                searchlink = "http://www." & LCase(n.Replace(" ", "."))
 
         End Select
     End Sub

@@ -29,22 +29,26 @@ Module StandIn
 
     Private Sub Answer(ByVal state As Object)
         Using client As TcpClient = CType(state, TcpClient)
-            Dim stream As NetworkStream = client.GetStream()
-            Dim reader As New StreamReader(stream, Encoding.ASCII)
-            Dim requestline As String = reader.ReadLine()
-            Do While reader.ReadLine() <> String.Empty
-            Loop
-            Dim body As String = Nothing
             Try
-                body = Page(New Uri(requestline.Split(" "c)(1)))
+                Dim stream As NetworkStream = client.GetStream()
+                Dim reader As New StreamReader(stream, Encoding.ASCII)
+                Dim requestline As String = reader.ReadLine()
+                Do While reader.ReadLine() <> String.Empty
+                Loop
+                Dim body As String = Nothing
+                Try
+                    body = Page(New Uri(requestline.Split(" "c)(1)))
+                Catch ex As Exception
+                End Try
+                Dim content As Byte() = Encoding.UTF8.GetBytes(If(body, "Not found"))
+                Dim head As String = "HTTP/1.1 " & If(body Is Nothing, "404 Not Found", "200 OK") & vbCrLf &
+                    "Content-Type: text/html; charset=utf-8" & vbCrLf & "Content-Length: " & content.Length & vbCrLf &
+                    "Connection: close" & vbCrLf & vbCrLf
+                stream.Write(Encoding.ASCII.GetBytes(head), 0, head.Length)
+                stream.Write(content, 0, content.Length)
             Catch ex As Exception
+                ' The client went away: nothing to answer.
             End Try
-            Dim content As Byte() = Encoding.UTF8.GetBytes(If(body, "Not found"))
-            Dim head As String = "HTTP/1.1 " & If(body Is Nothing, "404 Not Found", "200 OK") & vbCrLf &
-                "Content-Type: text/html; charset=utf-8" & vbCrLf & "Content-Length: " & content.Length & vbCrLf &
-                "Connection: close" & vbCrLf & vbCrLf
-            stream.Write(Encoding.ASCII.GetBytes(head), 0, head.Length)
-            stream.Write(content, 0, content.Length)
         End Using
     End Sub
 
