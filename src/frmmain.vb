@@ -679,9 +679,9 @@ Public Class frmmain
 
     Private Sub btnstartprcheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnstartprcheck.Click
         If Me.btnstartprcheck.Text = "Start Pagerank check" Then
-            Me.btnstartprcheck.Text = "Stop Pagerank Check"
             maxwebsites = Me.txtwebsites.Lines.Length
             If Me.maxwebsites > 0 Then
+                Me.btnstartprcheck.Text = "Stop Pagerank Check"
                 websites.Clear()
                 For i As Integer = 0 To Me.maxwebsites - 1
                     websites.Add(Me.txtwebsites.Lines(i).ToString)
