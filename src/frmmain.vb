@@ -39,7 +39,7 @@ Public Class frmmain
     Delegate Sub RichTextBox_Delegate(ByVal [string] As String)
 
     Private Sub RichTextBox2(ByVal [string] As String)
-        If Me.DataGridView1.InvokeRequired Then
+        If Me.txtscrapresults.InvokeRequired Then
             Dim d As New RichTextBox_Delegate(AddressOf RichTextBox2)
             Me.Invoke(d, New Object() {[string]})
         Else
@@ -485,6 +485,7 @@ Public Class frmmain
                     local = local & "&filter=0"
                 End If
 
+                querylist.Clear()
                 If Me.txtfootprint.Text = String.Empty Then
                     If searchlink = "Yahoo.com" Or searchlink = "Bing.com" Or cbnoresults.Text = "All" Then
                         maxpage = 1

@@ -31,9 +31,14 @@ Public Class ScraperTests
 
     <Fact>
     Public Sub ScrapesGoogleByDefaultWithoutGooglesOwnLinks()
+        ' The search thread must hand each result line to the window's thread.
+        Dim windowThread As Threading.Thread = Threading.Thread.CurrentThread
+        Dim fromWindowThread As Boolean = True
+        AddHandler form.txtscrapresults.TextChanged, Sub() fromWindowThread = fromWindowThread AndAlso Threading.Thread.CurrentThread Is windowThread
         Assert.Equal({"http://www.rosegarden.example/", "http://www.seedshop.example/", "http://www.citybikes.example/", "http://www.trailriders.example/"},
                      Scrape("garden", "bikes"))
         Assert.Equal(form.ToolStripProgressBar1.Maximum, form.ToolStripProgressBar1.Value)
+        Assert.True(fromWindowThread)
     End Sub
 
     <Fact>
@@ -71,6 +76,9 @@ Public Class ScraperTests
         Assert.True(WaitFor(Function() form.ToolStripStatusLabel1.Text = "Stoppe ner sökningarna!"))
         WaitFor(Function() False, 1)
         Assert.Equal({"http://www.rosegarden.example/", "http://www.seedshop.example/", ""}, form.txtscrapresults.Lines)
+        ' Starting again searches only the new keywords, not the stopped ones.
+        Assert.Equal({"http://www.rosegarden.example/", "http://www.seedshop.example/", "http://www.trailriders.example/"}, Scrape("garden", "mountain"))
+        Assert.Equal(form.ToolStripProgressBar1.Maximum, form.ToolStripProgressBar1.Value)
     End Sub
 
     <Fact>
