@@ -60,7 +60,7 @@ Public Class frmmain
         whattosearchfor = whattosearchfor.Replace("+", " ")
         Dim numresults As String = "All"
         Dim searchresults As New ArrayList()
-        Dim url As String = searchlink + "/search?q=" + whattosearchfor + "&hl=" + searchengine + "&num=" + numresults + "&btnG=Search"
+        Dim url As String = searchlink + "/search?q=" + whattosearchfor + "&hl=" + Regex.Match(searchengine, "hl=(\w+)").Groups(1).Value + "&num=" + numresults + "&btnG=Search"
         Dim found As Boolean = False
         Do
             Try
@@ -124,7 +124,7 @@ Public Class frmmain
 
         Dim links As New ArrayList()
         html = html.Replace("<b>", String.Empty)
-        Dim done As Boolean = False
+        Dim done As Boolean = html.IndexOf("a href=""") = -1
         While Not done
             Dim start As Integer = html.IndexOf("a href=""") + 8
             Dim link As String = html.Substring(start, html.Length - start)
@@ -193,7 +193,7 @@ Public Class frmmain
         Loop Until found
 
         links = New ArrayList()
-        done = False
+        done = html.IndexOf("a href=""") = -1
         While Not done
             Dim start As Integer = html.IndexOf("href=""") + 6
             Dim link As String = html.Substring(start, html.Length - start)
@@ -278,7 +278,7 @@ Public Class frmmain
         Loop Until found
 
         links = New ArrayList()
-        done = False
+        done = html.IndexOf("a href=""") = -1
         While Not done
             Dim start As Integer = html.IndexOf("a href=""") + 8
             Dim link As String = html.Substring(start, html.Length - start)
@@ -408,7 +408,7 @@ Public Class frmmain
     End Sub
 
     Private Sub btnimportkeywords_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnimportkeywords.Click
-        Me.opnfldlg.ShowDialog()
+        If Me.opnfldlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim filename As String = opnfldlg.FileName
 
@@ -441,6 +441,8 @@ Public Class frmmain
                 Me.ToolStripProgressBar1.Maximum = maxnoresults
 
 
+                proxyip.Clear()
+                port.Clear()
                 Dim textfile As String = Me.txtproxyfile.Text
                 If (textfile <> String.Empty) Then
                     globaltimeout = Convert.ToInt32(Me.txttimeout.Text)
@@ -507,7 +509,7 @@ Public Class frmmain
                         maxpage = CInt(Convert.ToInt32(Me.cbnoresults.Text) / 100)
                     End If
                     For i As Integer = 0 To Me.txtkeywords.Lines.Length - 1
-                        querylist.Add((Me.txtkeywords.Lines(i).ToString & local & " " & Me.txtfootprint.Text))
+                        querylist.Add((Me.txtkeywords.Lines(i).ToString & " " & Me.txtfootprint.Text & local))
                     Next
                     maxnoresults = querylist.Count
                 End If
@@ -536,6 +538,7 @@ Public Class frmmain
         Else
             stopsearch = True
             Me.btnstartscrap.Text = "Start scraping"
+            Me.btnstartscrap.Enabled = False
         End If
     End Sub
 
@@ -555,7 +558,7 @@ Public Class frmmain
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
         Try
 
-            Me.svfldlg.ShowDialog()
+            If Me.svfldlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             Dim filename As String = svfldlg.FileName
             If File.Exists(filename) Then
@@ -573,7 +576,7 @@ Public Class frmmain
             objWriter.Close()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -655,7 +658,7 @@ Public Class frmmain
 
     Private Sub btnimportwebsites_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnimportwebsites.Click
 
-        Me.opnfldlg.ShowDialog()
+        If Me.opnfldlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim filename As String = opnfldlg.FileName
 
@@ -689,6 +692,8 @@ Public Class frmmain
                 Next
 
 
+                proxyip.Clear()
+                port.Clear()
                 Dim textfile As String = Me.txtproxyfile.Text
                 If (textfile <> String.Empty) Then
                     globaltimeout = Convert.ToInt32(Me.txttimeout.Text)
@@ -735,7 +740,7 @@ Public Class frmmain
             pr = PageRank.GooglePageRank.GetPageRank(Me.websites(0).ToString())
         Else
             Dim max As Integer = Me.proxyip.Count
-            Dim myrandom As Integer = GetRandom(0, max - 1)
+            Dim myrandom As Integer = GetRandom(0, max)
             pr = PageRank.GooglePageRank.GetPageRankWithProxy(websites(0).ToString(), proxyip.Item(myrandom).ToString, Convert.ToInt32(port.Item(myrandom)))
         End If
         newrow = Me.DataGridView1.Rows.Add()
@@ -751,7 +756,7 @@ Public Class frmmain
 
     Private Sub btnsavepr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsavepr.Click
         Try
-            Me.svdlgcsv.ShowDialog()
+            If Me.svdlgcsv.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             Dim filename As String = svdlgcsv.FileName
 
@@ -794,7 +799,7 @@ Public Class frmmain
             System.IO.File.WriteAllText(filename, totalComboString.ToString)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -846,6 +851,7 @@ Public Class frmmain
         If Not mysearchthread.IsAlive Then
             Me.Timer1.Stop()
             Me.btnstartscrap.Text = "Start scraping"
+            Me.btnstartscrap.Enabled = True
         End If
 
     End Sub
@@ -905,7 +911,7 @@ Public Class frmmain
                     ElseIf searchlink = "Bing.com" Then
                         newresultslist = CType(BingSearch((querylist.Item(0).ToString & " " & Convert.ToString(i * 100))), ArrayList)
                     Else
-                        newresultslist = CType(GoogleSearchAdvanced((querylist.Item(0).ToString & " " & Convert.ToString(i * 100))), ArrayList)
+                        newresultslist = CType(GoogleSearchAdvanced((querylist.Item(0).ToString & "&start=" & Convert.ToString(i * 100))), ArrayList)
 
                     End If
                     If newresultslist.Count = 0 OrElse lastresult = newresultslist(newresultslist.Count - 1).ToString Then
@@ -956,6 +962,8 @@ Public Class frmmain
             Dim s As System.IO.Stream = resp.GetResponseStream()
             Dim sr As StreamReader = New StreamReader(s)
             strReply = sr.ReadToEnd()
+            sr.Close()
+            resp.Close()
             Dim webcount As Integer = CInt(strReply)
 
             If (webcount > Me.humancount) Then

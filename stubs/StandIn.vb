@@ -2,7 +2,7 @@
 ' Google, Yahoo and Bing, Google's toolbar PageRank service and the update server (updates.example).
 ' It listens on 127.0.0.1 as an HTTP proxy and computes every answer from the request, from the site list
 ' sites.txt beside it (URL, PageRank, words) and from a folder of update files.
-' Usage: StandIn.exe <port> [folder of update files, default: files beside it]
+' Usage: StandIn.exe <port> [folder of update files, default: files beside it] [site list, default: sites.txt beside it]
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -16,7 +16,7 @@ Module StandIn
 
     Sub Main(ByVal args As String())
         Dim here As String = AppDomain.CurrentDomain.BaseDirectory
-        For Each line As String In File.ReadAllLines(Path.Combine(here, "sites.txt"))
+        For Each line As String In File.ReadAllLines(If(args.Length > 2, args(2), Path.Combine(here, "sites.txt")))
             If line.Trim() <> String.Empty Then sites.Add(line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries))
         Next
         filesfolder = If(args.Length > 1, args(1), Path.Combine(here, "files"))
@@ -55,7 +55,7 @@ Module StandIn
     Private Function Page(ByVal url As Uri) As String
         Dim host As String = url.Host
         If host.StartsWith("www.google.") AndAlso url.AbsolutePath = "/search" Then
-            Return ResultsPage(Query(url, "q"), "<a href=""/preferences"">Settings</a> <a href=""http://webcache.googleusercontent.com/search?q=cache:1"">Cached</a>")
+            Return ResultsPage(Query(url, "q"), "<a href=""/preferences"">Settings</a> <a href=""http://webcache.googleusercontent.com/search?q=cache:1"">Cached</a>", CInt(Val(Query(url, "start"))))
         ElseIf host = "search.yahoo.com" AndAlso url.AbsolutePath = "/search" Then
             Return ResultsPage(Query(url, "p"), "<a href=""http://help.yahoo.com/"">Help</a> <a href=""http://l.yimg.com/logo.png"">Yahoo</a>")
         ElseIf host = "www.bing.com" AndAlso url.AbsolutePath = "/search" Then
@@ -83,14 +83,15 @@ Module StandIn
         Return String.Empty
     End Function
 
-    ' A results page: the count, a link for each site that has every word of the query, then the engine's own links.
-    Private Function ResultsPage(ByVal words As String, ByVal ownlinks As String) As String
+    ' A results page: the count, a link for each site that has every word of the query (at most 100, after
+    ' skipping the first ones), then the engine's own links.
+    Private Function ResultsPage(ByVal words As String, ByVal ownlinks As String, Optional ByVal first As Integer = 0) As String
         Dim wanted As String() = words.ToLower().Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
         Dim links As New StringBuilder()
         Dim count As Integer = 0
         For Each site As String() In sites
             If wanted.All(Function(word) site.Skip(2).Contains(word, StringComparer.OrdinalIgnoreCase)) Then
-                links.AppendLine("<div class=""result""><a href=""" & site(0) & """>" & site(0) & "</a></div>")
+                If count >= first AndAlso count < first + 100 Then links.AppendLine("<div class=""result""><a href=""" & site(0) & """>" & site(0) & "</a></div>")
                 count += 1
             End If
         Next

@@ -13,10 +13,10 @@ Public Class StandIn
     Public ReadOnly Port As Integer = FreePort()
     Private ReadOnly server As Process
 
-    ' Starts stubs' StandIn.exe; updates holds the update files it serves, else its own.
-    Public Sub New(Optional ByVal updates As String = Nothing)
+    ' Starts stubs' StandIn.exe; updates holds the update files it serves, else its own; sites its site list, else its own.
+    Public Sub New(Optional ByVal updates As String = Nothing, Optional ByVal sites As String = Nothing)
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "StandIn.exe")
-        server = Process.Start("mono", """" & exe & """ " & Port & If(updates Is Nothing, "", " """ & updates & """"))
+        server = Process.Start("mono", """" & exe & """ " & Port & If(updates Is Nothing, "", " """ & updates & """") & If(sites Is Nothing, "", " """ & sites & """"))
         Do Until Listening(Port)
             Thread.Sleep(50)
         Loop
@@ -103,6 +103,25 @@ Public Module Window
 
     Private Function Controls(ByVal parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Controls(c)))
+    End Function
+
+    ' A server on a free port that answers every request, whatever it asks, with the body.
+    Public Function AnswerAlways(ByVal body As String) As Integer
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim serve As New Thread(Sub()
+                                    Do
+                                        Using client As TcpClient = listener.AcceptTcpClient()
+                                            Dim reader As New StreamReader(client.GetStream())
+                                            Do While reader.ReadLine() <> String.Empty
+                                            Loop
+                                            Dim answer As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & body)
+                                            client.GetStream().Write(answer, 0, answer.Length)
+                                        End Using
+                                    Loop
+                                End Sub) With {.IsBackground = True}
+        serve.Start()
+        Return CType(listener.LocalEndpoint, IPEndPoint).Port
     End Function
 
     ' A text file holding the lines.

@@ -1,7 +1,5 @@
 Imports System.IO
 Imports System.Net
-Imports System.Net.Sockets
-Imports System.Text
 Imports SearchEngineScraper.PageRank
 
 Public Class PageRankTests
@@ -38,6 +36,8 @@ Public Class PageRankTests
     Public Sub ImportWebsitesAppendsTheFileLineByLine()
         form.txtwebsites.Text = "www.bakery.example"
         PickFile(AddressOf form.btnimportwebsites.PerformClick, TextFile("www.citybikes.example", "www.seedshop.example"))
+        Assert.Equal({"www.bakery.example", "www.citybikes.example", "www.seedshop.example"}, form.txtwebsites.Lines)
+        Answer(AddressOf form.btnimportwebsites.PerformClick, Sub(dialog) dialog.Close())
         Assert.Equal({"www.bakery.example", "www.citybikes.example", "www.seedshop.example"}, form.txtwebsites.Lines)
     End Sub
 
@@ -83,27 +83,10 @@ Public Class PageRankTests
 
     <Fact>
     Public Sub GooglePageRankReadsTheRankElseMinusOne()
-        Assert.Equal(10, GooglePageRank.GetPageRankWithProxy("www.a.example", "127.0.0.1", AnswerOnce("Rank_1:1:10" & vbLf)))
-        Assert.Equal(-1, GooglePageRank.GetPageRankWithProxy("www.a.example", "127.0.0.1", AnswerOnce("<html>Sorry</html>")))
+        Assert.Equal(10, GooglePageRank.GetPageRankWithProxy("www.a.example", "127.0.0.1", AnswerAlways("Rank_1:1:10" & vbLf)))
+        Assert.Equal(-1, GooglePageRank.GetPageRankWithProxy("www.a.example", "127.0.0.1", AnswerAlways("<html>Sorry</html>")))
         WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", StandIn.FreePort())
         Assert.Equal(-1, GooglePageRank.GetPageRank("www.citybikes.example"))
     End Sub
-
-    ' A server on a free port that answers one request, whatever it asks, with the body.
-    Private Shared Function AnswerOnce(ByVal body As String) As Integer
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        listener.BeginAcceptTcpClient(Sub(result)
-                                          Using client As TcpClient = listener.EndAcceptTcpClient(result)
-                                              Dim reader As New StreamReader(client.GetStream())
-                                              Do While reader.ReadLine() <> String.Empty
-                                              Loop
-                                              Dim answer As Byte() = Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & body)
-                                              client.GetStream().Write(answer, 0, answer.Length)
-                                          End Using
-                                          listener.Stop()
-                                      End Sub, Nothing)
-        Return CType(listener.LocalEndpoint, IPEndPoint).Port
-    End Function
 
 End Class

@@ -27,6 +27,9 @@ Public Class ScraperTests
         form.txtkeywords.Text = "roses"
         PickFile(AddressOf form.btnimportkeywords.PerformClick, TextFile("garden", "bikes"))
         Assert.Equal({"roses", "garden", "bikes"}, form.txtkeywords.Lines)
+        ' Cancelling the dialog imports nothing, not the file picked before.
+        Answer(AddressOf form.btnimportkeywords.PerformClick, Sub(dialog) dialog.Close())
+        Assert.Equal({"roses", "garden", "bikes"}, form.txtkeywords.Lines)
     End Sub
 
     <Fact>
@@ -46,6 +49,7 @@ Public Class ScraperTests
         form.cblocal.SelectedItem = "Google.co UK"
         form.cblanguage.SelectedItem = "Germany"
         form.cbnoresults.SelectedItem = "1000"
+        form.cbtime.SelectedItem = "USA"
         form.txtfootprint.Text = "roses"
         Assert.Equal({"http://www.rosegarden.example/", "http://www.rosegarden.example/", "http://www.flowerpost.example/"}, Scrape("garden", "flowers"))
     End Sub
@@ -73,12 +77,31 @@ Public Class ScraperTests
         Assert.True(WaitFor(Function() form.txtscrapresults.Text <> String.Empty))
         form.btnstartscrap.PerformClick()
         Assert.Equal("Start scraping", form.btnstartscrap.Text)
-        Assert.True(WaitFor(Function() form.ToolStripStatusLabel1.Text = "Stoppe ner sökningarna!"))
-        WaitFor(Function() False, 1)
+        ' The button lets the user start again only once the stopped search has ended.
+        Assert.True(WaitFor(Function() form.btnstartscrap.Enabled))
+        Assert.Equal("Stoppe ner sökningarna!", form.ToolStripStatusLabel1.Text)
         Assert.Equal({"http://www.rosegarden.example/", "http://www.seedshop.example/", ""}, form.txtscrapresults.Lines)
         ' Starting again searches only the new keywords, not the stopped ones.
         Assert.Equal({"http://www.rosegarden.example/", "http://www.seedshop.example/", "http://www.trailriders.example/"}, Scrape("garden", "mountain"))
         Assert.Equal(form.ToolStripProgressBar1.Maximum, form.ToolStripProgressBar1.Value)
+    End Sub
+
+    <Fact>
+    Public Sub ScrapesTheNextGooglePagesForMoreHits()
+        Dim sites As String = TextFile(Enumerable.Range(1, 150).Select(Function(n) "http://www.shop" & n & ".example/ 0 shop").ToArray())
+        Using New StandIn(Path.GetTempPath(), sites)
+            form.cbnoresults.SelectedItem = "200"
+            Assert.Equal(Enumerable.Range(1, 150).Select(Function(n) "http://www.shop" & n & ".example/"), Scrape("shop"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APageWithoutLinksGivesNoResults()
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", AnswerAlways("<html><body>No results</body></html>"))
+        For Each engine As String In {"Google.com", "Yahoo.com", "Bing.com"}
+            form.cblocal.SelectedItem = engine
+            Assert.Empty(Scrape("garden"))
+        Next
     End Sub
 
     <Fact>
