@@ -26,7 +26,7 @@ Public Class frmmain
     Private maxsearchtime As Integer
     Private dorandomsearchtime As Boolean
     Private maxpage As Integer
-    Private maxtime As Integer
+    Private resultpages As Integer
 
     Private footprint As String
 
@@ -36,11 +36,11 @@ Public Class frmmain
     End Sub
 
 
-    Delegate Sub RichTextBox_Delegate(ByVal [string] As String)
+    Delegate Sub AppendResult_Delegate(ByVal [string] As String)
 
-    Private Sub RichTextBox2(ByVal [string] As String)
+    Private Sub AppendResult(ByVal [string] As String)
         If Me.txtscrapresults.InvokeRequired Then
-            Dim d As New RichTextBox_Delegate(AddressOf RichTextBox2)
+            Dim d As New AppendResult_Delegate(AddressOf AppendResult)
             Me.Invoke(d, New Object() {[string]})
         Else
             Me.txtscrapresults.AppendText([string] & vbNewLine)
@@ -48,7 +48,7 @@ Public Class frmmain
         End If
     End Sub
 
-    Private Sub ProgressBar()
+    Private Sub StepProgressBar()
         Control.CheckForIllegalCrossThreadCalls = False
         Me.ToolStripProgressBar1.PerformStep()
     End Sub
@@ -117,9 +117,9 @@ Public Class frmmain
             countstring = Strings.Left(countstring, position)
             countstring = countstring.Replace(";", String.Empty)
             Dim numbers As String = Regex.Replace(countstring, "[^0-9]", String.Empty)
-            maxtime = CInt(CInt(numbers) / 100)
+            resultpages = CInt(CInt(numbers) / 100)
         Catch ex As Exception
-            maxtime = 0
+            resultpages = 0
         End Try
 
         Dim links As New ArrayList()
@@ -765,12 +765,12 @@ Public Class frmmain
 
             Dim totalComboString As New StringBuilder()
 
-            Dim columnCounter As Integer
-            For columnCounter = 0 To Me.DataGridView1.Rows.Count - 1 Step 1
+            Dim rowCounter As Integer
+            For rowCounter = 0 To Me.DataGridView1.Rows.Count - 1 Step 1
                 ' handle headers
                 Dim columnArray(Me.DataGridView1.Columns.Count - 1) As String
 
-                If columnCounter.Equals(0) Then
+                If rowCounter.Equals(0) Then
                     Dim headerColumnCounter As Integer
                     For headerColumnCounter = 0 To Me.DataGridView1.Columns.Count - 1 Step 1
                         columnArray(headerColumnCounter) = Me.DataGridView1.Columns(headerColumnCounter).HeaderText
@@ -784,17 +784,17 @@ Public Class frmmain
                 Dim rowColumnCounter As Integer
                 For rowColumnCounter = 0 To Me.DataGridView1.Columns.Count - 1 Step 1
 
-                    If Not Me.DataGridView1.Rows(columnCounter).IsNewRow Then
-                        columnArray(rowColumnCounter) = Me.DataGridView1(rowColumnCounter, columnCounter).Value.ToString ' builds up an array of the row values
+                    If Not Me.DataGridView1.Rows(rowCounter).IsNewRow Then
+                        columnArray(rowColumnCounter) = Me.DataGridView1(rowColumnCounter, rowCounter).Value.ToString ' builds up an array of the row values
 
                     End If
                 Next rowColumnCounter
 
-                If Not Me.DataGridView1.Rows(columnCounter).IsNewRow Then
+                If Not Me.DataGridView1.Rows(rowCounter).IsNewRow Then
                     totalComboString.AppendLine(String.Join(delimiter, columnArray))
                 End If
 
-            Next columnCounter
+            Next rowCounter
 
             System.IO.File.WriteAllText(filename, totalComboString.ToString)
 
@@ -872,7 +872,7 @@ Public Class frmmain
             End If
 
             For i As Integer = 0 To resultslist.Count - 1
-                RichTextBox2(resultslist(i).ToString)
+                AppendResult(resultslist(i).ToString)
             Next
 
             If (index <> (querylist.Count - 1)) Or maxpage > 1 Then
@@ -893,8 +893,8 @@ Public Class frmmain
 
             End If
             Dim checkpagecount As Integer = maxpage
-            If maxpage = -1 Or maxtime < maxpage Then
-                checkpagecount = maxtime
+            If maxpage = -1 Or resultpages < maxpage Then
+                checkpagecount = resultpages
             End If
 
             Dim lastresult As String = String.Empty
@@ -919,7 +919,7 @@ Public Class frmmain
                     Else
                         lastresult = newresultslist(newresultslist.Count - 1).ToString
                         For j As Integer = 0 To newresultslist.Count - 1
-                            RichTextBox2(newresultslist(j).ToString)
+                            AppendResult(newresultslist(j).ToString)
                         Next
 
                         If Not (i = (maxpage - 1)) Then
@@ -940,7 +940,7 @@ Public Class frmmain
                 Next
             End If
             Me.querylist.RemoveAt(0)
-            ProgressBar()
+            StepProgressBar()
         Next
         Me.ToolStripStatusLabel1.Text = "Finished!"
     End Sub
