@@ -75,8 +75,8 @@ Public Class frmmain
                     Dim responsestream As Stream = response.GetResponseStream()
                     Dim reader As New StreamReader(responsestream)
                     html = reader.ReadToEnd()
-                    hostlink = "http://" & response.ResponseUri.Host.ToString
-                    pathlink = "http://" & response.ResponseUri.Host.ToString & "/"
+                    hostlink = "http://" & response.ResponseUri.Host
+                    pathlink = "http://" & response.ResponseUri.Host & "/"
                     reader.Close()
                     reader.Dispose()
                     responsestream.Close()
@@ -89,8 +89,8 @@ Public Class frmmain
                     Dim responsestream As Stream = response.GetResponseStream()
                     Dim reader As New StreamReader(responsestream)
                     html = reader.ReadToEnd()
-                    hostlink = "http://" & response.ResponseUri.Host.ToString
-                    pathlink = "http://" & response.ResponseUri.Host.ToString & "/"
+                    hostlink = "http://" & response.ResponseUri.Host
+                    pathlink = "http://" & response.ResponseUri.Host & "/"
                     reader.Close()
                     reader.Dispose()
                     responsestream.Close()
@@ -226,9 +226,6 @@ Public Class frmmain
         Dim pathlink As String = Nothing
         Dim hostlink As String = Nothing
         Dim done As Boolean
-        Dim engine As String
-        Dim maxresults As String = "60"
-        engine = "http://www.google.com/search?hl=en&q="
         Dim links As ArrayList
         Dim searchresults As New ArrayList()
         Dim url As String = "http://www.bing.com/search?q=" + whattosearchfor + "&n=100"
@@ -249,8 +246,8 @@ Public Class frmmain
                     responsestream = response.GetResponseStream()
                     reader = New StreamReader(responsestream)
                     html = reader.ReadToEnd()
-                    hostlink = "http://" & response.ResponseUri.Host.ToString
-                    pathlink = "http://" & response.ResponseUri.Host.ToString & "/"
+                    hostlink = "http://" & response.ResponseUri.Host
+                    pathlink = "http://" & response.ResponseUri.Host & "/"
                 Else
                     Dim reader As StreamReader
                     Dim request As WebRequest = WebRequest.Create(url)
@@ -258,8 +255,8 @@ Public Class frmmain
                     Dim responsestream As Stream = response.GetResponseStream()
                     reader = New StreamReader(responsestream)
                     html = reader.ReadToEnd()
-                    hostlink = "http://" & response.ResponseUri.Host.ToString
-                    pathlink = "http://" & response.ResponseUri.Host.ToString & "/"
+                    hostlink = "http://" & response.ResponseUri.Host
+                    pathlink = "http://" & response.ResponseUri.Host & "/"
                     reader.Close()
                     reader.Dispose()
                     responsestream.Close()
@@ -383,11 +380,11 @@ Public Class frmmain
         Me.ToolStripStatusLabel1.Text = "Searching for: " & querylist(0).ToString
 
         If searchlink = "Yahoo.com" Then
-            resultslist = CType(YahooSearch((querylist.Item(0).ToString)), ArrayList)
+            resultslist = CType(YahooSearch(querylist.Item(0).ToString), ArrayList)
         ElseIf searchlink = "Bing.com" Then
-            resultslist = CType(BingSearch((querylist.Item(0).ToString)), ArrayList)
+            resultslist = CType(BingSearch(querylist.Item(0).ToString), ArrayList)
         Else
-            resultslist = CType(GoogleSearchAdvanced((querylist.Item(0).ToString)), ArrayList)
+            resultslist = CType(GoogleSearchAdvanced(querylist.Item(0).ToString), ArrayList)
 
         End If
         querylist.RemoveAt(0)
@@ -497,7 +494,7 @@ Public Class frmmain
                         maxpage = CInt(Convert.ToInt32(Me.cbnoresults.Text) / 100)
                     End If
                     For i As Integer = 0 To Me.txtkeywords.Lines.Length - 1
-                        querylist.Add(Me.txtkeywords.Lines(i).ToString & local)
+                        querylist.Add(Me.txtkeywords.Lines(i) & local)
                     Next
                     maxnoresults = querylist.Count
                 Else
@@ -509,7 +506,7 @@ Public Class frmmain
                         maxpage = CInt(Convert.ToInt32(Me.cbnoresults.Text) / 100)
                     End If
                     For i As Integer = 0 To Me.txtkeywords.Lines.Length - 1
-                        querylist.Add((Me.txtkeywords.Lines(i).ToString & " " & Me.txtfootprint.Text & local))
+                        querylist.Add(Me.txtkeywords.Lines(i) & " " & Me.txtfootprint.Text & local)
                     Next
                     maxnoresults = querylist.Count
                 End If
@@ -570,7 +567,7 @@ Public Class frmmain
 
             For numbers = 0 To Me.txtscrapresults.Lines.Count - 1
 
-                objWriter.WriteLine(Me.txtscrapresults.Lines(numbers).ToString)
+                objWriter.WriteLine(Me.txtscrapresults.Lines(numbers))
 
             Next
             objWriter.Close()
@@ -588,8 +585,6 @@ Public Class frmmain
         Me.cblanguage.Enabled = True
         Me.cbnoresults.Enabled = True
         Me.cbtime.Enabled = True
-        Dim lastindex As Integer
-        Dim n As String
         Dim local As String = Me.cblocal.Text
         Select Case local
             Case "Yahoo.com"
@@ -605,9 +600,7 @@ Public Class frmmain
                 Me.cbtime.Enabled = False
 
             Case Else
-                n = Me.cblocal.Text
-                lastindex = n.IndexOf(" ")
-                searchlink = "http://www." & LCase(n.Replace(" ", "."))
+                searchlink = "http://www." & LCase(local.Replace(" ", "."))
 
         End Select
     End Sub
@@ -688,7 +681,7 @@ Public Class frmmain
                 Me.btnstartprcheck.Text = "Stop Pagerank Check"
                 websites.Clear()
                 For i As Integer = 0 To Me.maxwebsites - 1
-                    websites.Add(Me.txtwebsites.Lines(i).ToString)
+                    websites.Add(Me.txtwebsites.Lines(i))
                 Next
 
 
@@ -810,7 +803,7 @@ Public Class frmmain
                 Dim list As New ArrayList
                 Dim numbers As Integer
                 For numbers = 0 To Me.txtscrapresults.Lines.Count - 1
-                    list.Add(Me.txtscrapresults.Lines(numbers).ToString)
+                    list.Add(Me.txtscrapresults.Lines(numbers))
 
                 Next
                 list.Sort()
@@ -862,12 +855,12 @@ Public Class frmmain
             Me.ToolStripStatusLabel1.Text = "Searching for: " & querylist(0).ToString
 
             If searchlink = "Yahoo.com" Then
-                resultslist = CType(YahooSearch((querylist.Item(0).ToString)), ArrayList)
+                resultslist = CType(YahooSearch(querylist.Item(0).ToString), ArrayList)
             ElseIf searchlink = "Bing.com" Then
-                resultslist = CType(BingSearch((querylist.Item(0).ToString)), ArrayList)
+                resultslist = CType(BingSearch(querylist.Item(0).ToString), ArrayList)
 
             Else
-                resultslist = CType(GoogleSearchAdvanced((querylist.Item(0).ToString)), ArrayList)
+                resultslist = CType(GoogleSearchAdvanced(querylist.Item(0).ToString), ArrayList)
 
             End If
 
@@ -907,11 +900,11 @@ Public Class frmmain
                     Me.ToolStripStatusLabel1.Text = "Searching for: " & querylist(0).ToString & " page " & (i + 1).ToString
 
                     If searchlink = "Yahoo.com" Then
-                        newresultslist = CType(YahooSearch((querylist.Item(0).ToString & " " & Convert.ToString(i * 100))), ArrayList)
+                        newresultslist = CType(YahooSearch(querylist.Item(0).ToString & " " & Convert.ToString(i * 100)), ArrayList)
                     ElseIf searchlink = "Bing.com" Then
-                        newresultslist = CType(BingSearch((querylist.Item(0).ToString & " " & Convert.ToString(i * 100))), ArrayList)
+                        newresultslist = CType(BingSearch(querylist.Item(0).ToString & " " & Convert.ToString(i * 100)), ArrayList)
                     Else
-                        newresultslist = CType(GoogleSearchAdvanced((querylist.Item(0).ToString & "&start=" & Convert.ToString(i * 100))), ArrayList)
+                        newresultslist = CType(GoogleSearchAdvanced(querylist.Item(0).ToString & "&start=" & Convert.ToString(i * 100)), ArrayList)
 
                     End If
                     If newresultslist.Count = 0 OrElse lastresult = newresultslist(newresultslist.Count - 1).ToString Then
@@ -952,7 +945,7 @@ Public Class frmmain
     End Sub
 
     Private Sub tmrupdate_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrupdate.Tick
-        'Stops the timer from ticking we
+        'Stops the timer from ticking
         Me.tmrupdate.Stop()
         Try
             Dim strReply As String
